@@ -7,6 +7,12 @@ using DevComponents.DotNetBar.Controls;
 using DevComponents.DotNetBar;
 using DevComponents.Editors;
 using System.IO;
+using System.Collections.Generic;
+using System.Data;
+using System.Diagnostics;
+using System.Net;
+using System.Net.NetworkInformation;
+using System.Net.Sockets;
 
 namespace CauHinhJX
 {
@@ -1199,6 +1205,388 @@ namespace CauHinhJX
             InitializeComponentPart3();
             InitializeComponentPart4();
             InitializeComponentPart5();
+        }
+
+        public frmCauHinhJX()
+        {
+            InitializeComponent();
+        }
+
+        string sqlDanhSachCSDL = "SELECT name FROM master..sysdatabases";
+
+        // Các địa chỉ IPv4 của máy này (kể cả loopback)
+        private List<string> LayDanhSachIP()
+        {
+            List<string> ds = new List<string>();
+            foreach (NetworkInterface card in NetworkInterface.GetAllNetworkInterfaces())
+                foreach (UnicastIPAddressInformation ip in card.GetIPProperties().UnicastAddresses)
+                    if (ip.Address.AddressFamily == AddressFamily.InterNetwork)
+                        ds.Add(ip.Address.ToString());
+            return ds;
+        }
+
+        // Đọc 5 file cấu hình vào các nhãn
+        private void DocFile()
+        {
+            IniFile db = new IniFile("Database.ini");
+            txtTenServer.Text = db.Read("ServerName", "Database");
+            txtCong.Text = db.Read("Port", "Database");
+            txtTenCSDL.Text = db.Read("Database", "Database");
+            txtTenNguoiDung.Text = db.Read("UserName", "Database");
+            txtMatKhau.Text = db.Read("Password", "Database");
+
+            IniFile sv = new IniFile("ServerCfg.ini");
+            txtIP.Text = sv.Read("IP", "Gateway"); txtCongSVCFG.Text = sv.Read("Port", "Gateway");
+            txtIPDB.Text = sv.Read("IP", "Database"); txtPortDB.Text = sv.Read("Port", "Database");
+            txtTransferIP.Text = sv.Read("IP", "Transfer"); txtTransferPort.Text = sv.Read("Port", "Transfer");
+            txtChatIP.Text = sv.Read("IP", "Chat"); txtChatPort.Text = sv.Read("Port", "Chat");
+            txtIPTong.Text = sv.Read("IP", "Tong"); txtPortTong.Text = sv.Read("Port", "Tong");
+            txtGameServerIP.Text = sv.Read("IP", "GameServer"); txtGameServerPort.Text = sv.Read("Port", "GameServer");
+            txtOverloadIP.Text = sv.Read("MaxPlayer", "Overload"); txtOverLoadPort.Text = sv.Read("Precision", "Overload");
+
+            IniFile rl = new IniFile("Relay_config.ini");
+            txtRootIP.Text = rl.Read("IP", "Root"); txtRootfreebuffer.Text = rl.Read("FreeBuffer", "Root");
+            txtRootbuffersize.Text = rl.Read("BufferSize", "Root"); txtRootretryinterval.Text = rl.Read("RetryInterval", "Root");
+            txtGetewayIP.Text = rl.Read("IP", "Gateway"); txtGetewayfreebuffer.Text = rl.Read("FreeBuffer", "Gateway");
+            txtGatewaybuffersize.Text = rl.Read("BufferSize", "Gateway"); txtGatewayretryinterval.Text = rl.Read("RetryInterval", "Gateway");
+            txtDbroleIP.Text = rl.Read("IP", "Dbrole"); txtDbrolefreebuffer.Text = rl.Read("FreeBuffer", "Dbrole");
+            txtDbrolebuffersize.Text = rl.Read("BufferSize", "Dbrole"); txtDbroleretryinterval.Text = rl.Read("RetryInterval", "Dbrole");
+            txtRelayplayercnt.Text = rl.Read("PlayerCnt", "Relay"); txtRelayprecision.Text = rl.Read("Precision", "Relay");
+            txtRelayfreebuffer.Text = rl.Read("BufferSize", "Relay"); txtRelaybuffersize.Text = rl.Read("RetryInterval", "Relay");
+            txtHostplayercnt.Text = rl.Read("PlayerCnt", "Host"); txtHostprecision.Text = rl.Read("Precision", "Host");
+            txtHostfreebuffer.Text = rl.Read("BufferSize", "Host"); txtHostbuffersize.Text = rl.Read("RetryInterval", "Host");
+            txtChatplayercnt.Text = rl.Read("PlayerCnt", "Chat"); txtChatprecision.Text = rl.Read("Precision", "Chat");
+            txtChatfreebuffer.Text = rl.Read("BufferSize", "Chat"); txtChatbuffersize.Text = rl.Read("RetryInterval", "Chat");
+            txtTongplayercnt.Text = rl.Read("PlayerCnt", "Tong"); txtTongprecision.Text = rl.Read("Precision", "Tong");
+            txtTongfreebuffer.Text = rl.Read("BufferSize", "Tong"); txtTongbuffersize.Text = rl.Read("RetryInterval", "Tong");
+
+            richTextBox1.Text = File.Exists("Bishop.ini") ? File.ReadAllText("Bishop.ini") : "";
+
+            IniFile st = new IniFile("StartupCfg.ini");
+            txtBishopAcc.Text = st.Read("Account", "Bishop"); txtPassBishop.Text = st.Read("Password", "Bishop");
+            txtS3relayAcc.Text = st.Read("Account", "S3relay"); txtPassS3relay.Text = st.Read("Password", "S3relay");
+            txtPathSV.Text = st.Read("Path", "Server"); txtIPSV.Text = st.Read("IP", "Server"); txtMACSV.Text = st.Read("MAC", "Server");
+        }
+
+        // Ghi ô nhập vào file, bỏ qua ô trống
+        private void GhiNeuCo(string file, string muc, string khoa, TextBoxX o)
+        {
+            if (o.Text != "") new IniFile(file).Write(khoa, o.Text, muc);
+        }
+
+        private void frmCauHinhJX_Load(object sender, EventArgs e)
+        {
+            DocFile();
+        }
+
+        private void cmdRead_Click(object sender, EventArgs e)
+        {
+            DocFile();
+        }
+
+        private void cmdThayDoiDB_Click(object sender, EventArgs e)
+        {
+            GhiNeuCo("Database.ini", "Database", "ServerName", txtChagSVDB);
+            DocFile();
+        }
+
+        private void txtChagSVDB_KeyPress(object sender, KeyPressEventArgs e)
+        {
+            if (e.KeyChar == (char)Keys.Enter) cmdThayDoiDB_Click(sender, e);
+        }
+
+        private void cmdThayDoiTenCSDL_Click(object sender, EventArgs e)
+        {
+            GhiNeuCo("Database.ini", "Database", "Database", txtChagCSDLDB);
+            DocFile();
+        }
+
+        private void cmdThayDoiUserDB_Click(object sender, EventArgs e)
+        {
+            GhiNeuCo("Database.ini", "Database", "UserName", txtChagUserDB);
+            DocFile();
+        }
+
+        private void cmdThayDoiPassDB_Click(object sender, EventArgs e)
+        {
+            GhiNeuCo("Database.ini", "Database", "Password", txtChagPassDB);
+            DocFile();
+        }
+
+        private void cmdSaveDatabase_Click(object sender, EventArgs e)
+        {
+            GhiNeuCo("Database.ini", "Database", "ServerName", txtChagSVDB);
+            GhiNeuCo("Database.ini", "Database", "Database", txtChagCSDLDB);
+            GhiNeuCo("Database.ini", "Database", "UserName", txtChagUserDB);
+            GhiNeuCo("Database.ini", "Database", "Password", txtChagPassDB);
+            DocFile();
+        }
+
+        private void cmdLamLai_Click(object sender, EventArgs e)
+        {
+            txtChagSVDB.Text = txtChagCSDLDB.Text = txtChagUserDB.Text = txtChagPassDB.Text = "";
+        }
+
+        private void cmdChon_Click(object sender, EventArgs e)
+        {
+            listIPSVCFG.Items.Clear();
+            listIPSVCFG.Items.AddRange(LayDanhSachIP().ToArray());
+        }
+
+        private void listIPSVCFG_SelectedIndexChanged(object sender, EventArgs e)
+        {
+            if (listIPSVCFG.SelectedItem != null) txtIPAddressSVCFG.Text = listIPSVCFG.SelectedItem.ToString();
+        }
+
+        private void cmdLuuLaiIPCfgSV_Click(object sender, EventArgs e)
+        {
+            if (txtIPAddressSVCFG.Text == "") { MessageBox.Show("Bạn chưa chọn địa chỉ IP Address!", "Thông báo"); return; }
+            IniFile sv = new IniFile("ServerCfg.ini");
+            foreach (string muc in new string[] { "Gateway", "Database", "Transfer", "Chat", "Tong", "GameServer" })
+                sv.Write("IP", txtIPAddressSVCFG.Text, muc);
+            DocFile();
+        }
+
+        private void cmdChonIPRelay_Click(object sender, EventArgs e)
+        {
+            listIPRelay.Items.Clear();
+            listIPRelay.Items.AddRange(LayDanhSachIP().ToArray());
+        }
+
+        private void listIPRelay_SelectedIndexChanged(object sender, EventArgs e)
+        {
+            if (listIPRelay.SelectedItem != null) txtrelay_config.Text = listIPRelay.SelectedItem.ToString();
+        }
+
+        private void cmdLuurelay_config_Click(object sender, EventArgs e)
+        {
+            if (txtrelay_config.Text == "") { MessageBox.Show("Bạn chưa chọn địa chỉ IP Address!", "Thông báo"); return; }
+            IniFile rl = new IniFile("Relay_config.ini");
+            foreach (string muc in new string[] { "Root", "Gateway", "Dbrole" })
+                rl.Write("IP", txtrelay_config.Text, muc);
+            DocFile();
+        }
+
+        private void cmdLuuLai_Click(object sender, EventArgs e)
+        {
+            File.WriteAllText("Bishop.ini", richTextBox1.Text);
+        }
+
+        private void cmdLuuSTBishop_Click(object sender, EventArgs e)
+        {
+            GhiNeuCo("StartupCfg.ini", "Bishop", "Account", txtChagAccST);
+            GhiNeuCo("StartupCfg.ini", "Bishop", "Password", txtChagPassBishop);
+            DocFile();
+        }
+
+        private void cmdLamLaiBishopST_Click(object sender, EventArgs e)
+        {
+            txtChagAccST.Text = txtChagPassBishop.Text = "";
+        }
+
+        private void cmdLuuS3relay_Click(object sender, EventArgs e)
+        {
+            GhiNeuCo("StartupCfg.ini", "S3relay", "Account", txtChagS3relayAcc);
+            GhiNeuCo("StartupCfg.ini", "S3relay", "Password", txtChagPassS3relay);
+            DocFile();
+        }
+
+        private void cmdLamLaiS3relay_Click(object sender, EventArgs e)
+        {
+            txtChagS3relayAcc.Text = txtChagPassS3relay.Text = "";
+        }
+
+        private void cmdLayDuongDan_Click(object sender, EventArgs e)
+        {
+            OpenFileDialog chon = new OpenFileDialog();
+            if (chon.ShowDialog() == DialogResult.OK) txtPath.Text = chon.FileName;
+        }
+
+        private void buttonX1_Click(object sender, EventArgs e)
+        {
+            listIP.Items.Clear();
+            listIP.Items.AddRange(LayDanhSachIP().ToArray());
+        }
+
+        private void cmdGetMAC_Click(object sender, EventArgs e)
+        {
+            listIP.Items.Clear();
+            foreach (NetworkInterface card in NetworkInterface.GetAllNetworkInterfaces())
+            {
+                string mac = BitConverter.ToString(card.GetPhysicalAddress().GetAddressBytes());
+                if (card.NetworkInterfaceType != NetworkInterfaceType.Loopback && mac != "") listIP.Items.Add(mac);
+            }
+        }
+
+        private void listIP_SelectedIndexChanged(object sender, EventArgs e)
+        {
+            if (listIP.SelectedItem == null) return;
+            IPAddress ip;
+            string chon = listIP.SelectedItem.ToString();
+            if (IPAddress.TryParse(chon, out ip)) txtMAC.Text = chon; else txtMAC1.Text = chon;
+        }
+
+        private void buttonX4_Click(object sender, EventArgs e)
+        {
+            txtMAC.Text = LayDanhSachIP().Find(ip => !IPAddress.IsLoopback(IPAddress.Parse(ip)));
+        }
+
+        private void buttonX3_Click(object sender, EventArgs e)
+        {
+            GhiNeuCo("StartupCfg.ini", "Server", "Path", txtPath);
+            GhiNeuCo("StartupCfg.ini", "Server", "IP", txtMAC);
+            GhiNeuCo("StartupCfg.ini", "Server", "MAC", txtMAC1);
+            DocFile();
+        }
+
+        private void buttonX2_Click(object sender, EventArgs e)
+        {
+            txtPath.Text = txtMAC.Text = txtMAC1.Text = "";
+        }
+
+        private void cmdChayServer_Click(object sender, EventArgs e)
+        {
+            string duongDan = new IniFile("StartupCfg.ini").Read("Path", "Server");
+            if (duongDan == "" || !File.Exists(duongDan)) { MessageBox.Show("Không tìm thấy chương trình Server: " + duongDan, "Thông báo"); return; }
+            duongDan = Path.GetFullPath(duongDan);
+            Process.Start(new ProcessStartInfo(duongDan) { WorkingDirectory = Path.GetDirectoryName(duongDan), UseShellExecute = false });
+        }
+
+        private void cmdThoat_Click(object sender, EventArgs e)
+        {
+            this.Close();
+        }
+
+        // Tab Tài khoản
+        private string ChuoiKetNoi(string csdl)
+        {
+            SqlConnectionStringBuilder ketNoi = new SqlConnectionStringBuilder();
+            ketNoi.DataSource = cbServer.Text;
+            ketNoi.InitialCatalog = csdl;
+            ketNoi.UserID = txtTenDangNhap.Text;
+            ketNoi.Password = txtPass.Text;
+            return ketNoi.ConnectionString;
+        }
+
+        // Chạy một câu lệnh SQL với các tham số (tên, giá trị, ...), trả về ô đầu tiên
+        private object ChayLenh(string sql, params object[] thamSo)
+        {
+            using (SqlConnection cn = new SqlConnection(ChuoiKetNoi(cbAccount.Text)))
+            {
+                SqlCommand lenh = new SqlCommand(sql, cn);
+                for (int i = 0; i < thamSo.Length; i += 2) lenh.Parameters.AddWithValue((string)thamSo[i], thamSo[i + 1]);
+                cn.Open();
+                return lenh.ExecuteScalar();
+            }
+        }
+
+        // Nạp danh sách tài khoản (có tên chứa tim), cùng số tài khoản khi nạp cả danh sách
+        private void NapDanhSach(string tim)
+        {
+            SqlDataAdapter da = new SqlDataAdapter("SELECT iid, cAccName, nExtPoint FROM Account_Habitus", ChuoiKetNoi(cbAccount.Text));
+            if (tim != "")
+            {
+                da.SelectCommand.CommandText += " WHERE cAccName LIKE @ten";
+                da.SelectCommand.Parameters.AddWithValue("@ten", "%" + tim + "%");
+            }
+            DataTable bang = new DataTable();
+            da.Fill(bang);
+            gvtaikhoan.DataSource = bang;
+            if (tim != "") return;
+            int online = Convert.ToInt32(ChayLenh("SELECT COUNT(*) FROM Account_Habitus WHERE bOnline = 1"));
+            txtTongSoTK.Text = bang.Rows.Count.ToString();
+            txtTongSoTKOnline.Text = online.ToString();
+            txtTongSoTKOff.Text = (bang.Rows.Count - online).ToString();
+        }
+
+        private void cmdLamTuoi_Click(object sender, EventArgs e)
+        {
+            cbServer.Items.Clear();
+            foreach (string ip in LayDanhSachIP()) cbServer.Items.Add(new ComboItem { Text = ip });
+        }
+
+        private void rdSQL1_CheckedChanged(object sender, EventArgs e)
+        {
+            if (rdSQL1.Checked) sqlDanhSachCSDL = "SELECT name FROM master..sysdatabases";
+        }
+
+        private void rdSQL2_CheckedChanged(object sender, EventArgs e)
+        {
+            if (rdSQL2.Checked) sqlDanhSachCSDL = "SELECT name FROM sys.databases";
+        }
+
+        private void cmdLamTuoi1_Click(object sender, EventArgs e)
+        {
+            try
+            {
+                using (SqlConnection cn = new SqlConnection(ChuoiKetNoi("")))
+                {
+                    cn.Open();
+                    SqlDataReader doc = new SqlCommand(sqlDanhSachCSDL, cn).ExecuteReader();
+                    cbAccount.Items.Clear();
+                    while (doc.Read()) cbAccount.Items.Add(new ComboItem { Text = doc.GetString(0) });
+                }
+            }
+            catch (Exception ex) { MessageBox.Show("Không kết nối được tới SQL Server: " + ex.Message, "Lỗi"); }
+        }
+
+        private void cmdConnect_Click(object sender, EventArgs e)
+        {
+            try { NapDanhSach(""); }
+            catch (Exception ex) { MessageBox.Show("Không nạp được danh sách tài khoản: " + ex.Message, "Lỗi"); }
+        }
+
+        private void gvtaikhoan_CellClick(object sender, DataGridViewCellEventArgs e)
+        {
+            if (e.RowIndex < 0) return;
+            DataGridViewRow dong = gvtaikhoan.Rows[e.RowIndex];
+            txtIDUser.Text = dong.Cells["iid"].Value.ToString();
+            txtTenTaiKhoan.Text = txtDKTenTaiKhoan.Text = dong.Cells["cAccName"].Value.ToString();
+        }
+
+        private void cmdAddCion_Click(object sender, EventArgs e)
+        {
+            int iid, xu;
+            if (!int.TryParse(txtIDUser.Text, out iid) || !int.TryParse(txtCion.Text, out xu))
+            { MessageBox.Show("Hãy chọn tài khoản và nhập số xu là số nguyên!", "Thông báo"); return; }
+            ChayLenh("UPDATE Account_Habitus SET nExtPoint = nExtPoint + @xu WHERE iid = @iid", "@xu", xu, "@iid", iid);
+            NapDanhSach("");
+        }
+
+        private void cmdTaoTaiKhoan_Click(object sender, EventArgs e)
+        {
+            string ten = txtDKTenTaiKhoan.Text;
+            if (ten == "" || txtDKMK1.Text == "") { MessageBox.Show("Hãy nhập tên tài khoản và mật khẩu!", "Thông báo"); return; }
+            if (Convert.ToInt32(ChayLenh("SELECT COUNT(*) FROM Account_Info WHERE cAccName = @ten", "@ten", ten)) > 0)
+            { MessageBox.Show("Tài khoản " + ten + " đã tồn tại!", "Thông báo"); return; }
+            ChayLenh("INSERT INTO Account_Info (cAccName, cPassWord, cSecPassWord, cRealName) VALUES (@ten, @mk1, @mk2, @hoten)",
+                "@ten", ten, "@mk1", txtDKMK1.Text, "@mk2", txtDKMK2.Text, "@hoten", txtDKHoVaTen.Text);
+            ChayLenh("INSERT INTO Account_Habitus (cAccName, dEndDate) VALUES (@ten, @ngay)", "@ten", ten, "@ngay", dateNgayHetHan.Value);
+            NapDanhSach("");
+        }
+
+        private void cmdXoaTaiKhoan_Click(object sender, EventArgs e)
+        {
+            string ten = txtDKTenTaiKhoan.Text;
+            if (MessageBox.Show("Bạn có chắc muốn xóa tài khoản " + ten + "?", "Xác nhận", MessageBoxButtons.YesNo) != DialogResult.Yes) return;
+            ChayLenh("DELETE FROM Account_Info WHERE cAccName = @ten; DELETE FROM Account_Habitus WHERE cAccName = @ten", "@ten", ten);
+            NapDanhSach("");
+        }
+
+        private void cmdGiaHangTK_Click(object sender, EventArgs e)
+        {
+            ChayLenh("UPDATE Account_Habitus SET dEndDate = @ngay WHERE cAccName = @ten", "@ngay", dateGiaHang.Value, "@ten", txtDKTenTaiKhoan.Text);
+            NapDanhSach("");
+        }
+
+        private void cmdTimKiemTK_Click(object sender, EventArgs e)
+        {
+            NapDanhSach(txtTimKiemTK.Text);
+        }
+
+        private void txtTimKiemTK_TextChanged(object sender, EventArgs e)
+        {
+            if (txtTimKiemTK.Text == "" && gvtaikhoan.DataSource != null) NapDanhSach("");
         }
     }
 }
