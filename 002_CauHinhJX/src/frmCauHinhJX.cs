@@ -1338,13 +1338,17 @@ namespace CauHinhJX
             if (listIPSVCFG.SelectedItem != null) txtIPAddressSVCFG.Text = listIPSVCFG.SelectedItem.ToString();
         }
 
+        // Ghi địa chỉ IP trong ô vào mục IP của các phần, rồi đọc lại
+        private void LuuIP(TextBoxX o, string file, params string[] cacMuc)
+        {
+            if (o.Text == "") { MessageBox.Show("Bạn chưa chọn địa chỉ IP Address!", "Thông báo"); return; }
+            foreach (string muc in cacMuc) GhiNeuCo(file, muc, "IP", o);
+            DocFile();
+        }
+
         private void cmdLuuLaiIPCfgSV_Click(object sender, EventArgs e)
         {
-            if (txtIPAddressSVCFG.Text == "") { MessageBox.Show("Bạn chưa chọn địa chỉ IP Address!", "Thông báo"); return; }
-            IniFile sv = new IniFile("ServerCfg.ini");
-            foreach (string muc in new string[] { "Gateway", "Database", "Transfer", "Chat", "Tong", "GameServer" })
-                sv.Write("IP", txtIPAddressSVCFG.Text, muc);
-            DocFile();
+            LuuIP(txtIPAddressSVCFG, "ServerCfg.ini", "Gateway", "Database", "Transfer", "Chat", "Tong", "GameServer");
         }
 
         private void cmdChonIPRelay_Click(object sender, EventArgs e)
@@ -1360,11 +1364,7 @@ namespace CauHinhJX
 
         private void cmdLuurelay_config_Click(object sender, EventArgs e)
         {
-            if (txtrelay_config.Text == "") { MessageBox.Show("Bạn chưa chọn địa chỉ IP Address!", "Thông báo"); return; }
-            IniFile rl = new IniFile("Relay_config.ini");
-            foreach (string muc in new string[] { "Root", "Gateway", "Dbrole" })
-                rl.Write("IP", txtrelay_config.Text, muc);
-            DocFile();
+            LuuIP(txtrelay_config, "Relay_config.ini", "Root", "Gateway", "Dbrole");
         }
 
         private void cmdLuuLai_Click(object sender, EventArgs e)
