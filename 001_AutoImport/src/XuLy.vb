@@ -136,11 +136,11 @@ Module XuLy
             Dim adapter As New SqlDataAdapter
             Dim Command As New SqlCommand(sqlString, ketnoi)
             adapter.SelectCommand = Command
-            ' On any failure the result is the empty DataTable created above, which has no
-            ' columns.
+            ' A failure raises to the caller, so it is not taken for a query with no rows.
             adapter.Fill(ds, "table")
             Result = ds.Tables("table")
         Catch ex As Exception
+            Throw
         Finally
             If ketnoi.State = ConnectionState.Open Then ketnoi.Close()
         End Try
@@ -205,9 +205,10 @@ Module XuLy
             Next
             Dim data As New SqlDataAdapter
             data.SelectCommand = cmd
-            ' Errors are swallowed, so a failed query returns an empty DataSet.
+            ' A failure raises to the caller, so it is not taken for an empty DataSet.
             data.Fill(dssource)
         Catch ex As Exception
+            Throw
         Finally
             If connect.State = ConnectionState.Open Then connect.Close()
         End Try
@@ -236,10 +237,10 @@ Module XuLy
                 Dim sqlparam As New SqlParameter(pars(i).ToString, pars(i + 1))
                 cmd.Parameters.Add(sqlparam)
             Next
-            ' Returns Nothing on failure or when the query yields no rows.
+            ' Returns Nothing when the query yields no rows; a failure raises to the caller.
             obj = cmd.ExecuteScalar
         Catch ex As Exception
-            Return obj
+            Throw
         Finally
             If connect.State = ConnectionState.Open Then connect.Close()
         End Try
@@ -267,26 +268,29 @@ Module XuLy
         Dim row As DataRow
         Dim temp As String = ""
         'Chuyển sang Mảng dạng 2
-        While reader.EndOfStream = False
-            Dim line = reader.ReadLine
-            'Tạo mảng dạng 2 bao gồm các cột
-            buffer = Split(line, vbTab)
-            ' Lines with fewer than 4 tab-separated fields are skipped. Field 0 is never read.
-            ' Field 1 is the date, field 2 the time and field 3 the badge code.
-            If buffer.Length >= 4 Then
-                row = Result.NewRow
-                temp = Replace(buffer(1), "-", "/")
-                ' Dashes become slashes before parsing, so "05-03-2024" and "05/03/2024" both
-                ' parse. Any other layout, or an invalid day, throws FormatException.
-                row("ngay_cong") = DateTime.ParseExact(temp, "dd/MM/yyyy", CultureInfo.InvariantCulture)
-                ' Keeps hours and minutes only: "08:15:30" becomes "08:15".
-                row("gio") = Left(buffer(2), 5)
-                ' All apostrophes are removed: "'00123" becomes "00123".
-                row("barcode") = Replace(buffer(3), "'", "")
-                Result.Rows.Add(row)
-            End If
-        End While
-        reader.Close()
+        Try
+            While reader.EndOfStream = False
+                Dim line = reader.ReadLine
+                'Tạo mảng dạng 2 bao gồm các cột
+                buffer = Split(line, vbTab)
+                ' Lines with fewer than 4 tab-separated fields are skipped. Field 0 is never read.
+                ' Field 1 is the date, field 2 the time and field 3 the badge code.
+                If buffer.Length >= 4 Then
+                    row = Result.NewRow
+                    temp = Replace(buffer(1), "-", "/")
+                    ' Dashes become slashes before parsing, so "05-03-2024" and "05/03/2024" both
+                    ' parse. Any other layout, or an invalid day, throws FormatException.
+                    row("ngay_cong") = DateTime.ParseExact(temp, "dd/MM/yyyy", CultureInfo.InvariantCulture)
+                    ' Keeps hours and minutes only: "08:15:30" becomes "08:15".
+                    row("gio") = Left(buffer(2), 5)
+                    ' All apostrophes are removed: "'00123" becomes "00123".
+                    row("barcode") = Replace(buffer(3), "'", "")
+                    Result.Rows.Add(row)
+                End If
+            End While
+        Finally
+            reader.Close()
+        End Try
         Return Result
     End Function
 

@@ -61,6 +61,13 @@ Public Class DatabaseTests
         Assert.Equal({"10", "20"}, {form.nPoint.Text, form.nPointAdd.Text})
         Assert.True(form.btnNap.Enabled)
         Assert.False(form.txtAccount.Enabled)
+        Click(form.Button1)
+        form.mainTab.SelectedTab = form.tabServer
+        form.txtPassword.Text = "wrong"
+        Click(form.btnSaveServerInfo)
+        form.mainTab.SelectedTab = form.tabPath
+        Assert.Equal("Không thể kết nối đến sql kìa mày !", Click(form.btnKiemTra))
+        Assert.False(form.btnNap.Enabled)
         CloseMain(form)
     End Sub
 
@@ -73,6 +80,14 @@ Public Class DatabaseTests
         Assert.Equal("", Click(form.btnNap))
         Assert.Equal({"10", "25"}, {form.nPoint.Text, form.nPointAdd.Text})
         Assert.True(form.btnKiemTra.Enabled)
+        CloseMain(form)
+    End Sub
+
+    <Fact>
+    Public Sub QueriesRaiseDatabaseErrors()
+        Dim form = OpenConnected()
+        Assert.ThrowsAny(Of SqlException)(Function() XuLy.ExcuteQuery("SELECT nope FROM Missing", CommandType.Text))
+        Assert.ThrowsAny(Of SqlException)(Function() XuLy.ExecuteScalar("SELECT nope FROM Missing", CommandType.Text))
         CloseMain(form)
     End Sub
 End Class

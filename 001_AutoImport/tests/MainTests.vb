@@ -49,4 +49,13 @@ Public Class MainTests
         Assert.Equal({True, True, False, False}, {form.txtAccount.Enabled, form.btnKiemTra.Enabled, form.txtPoint.Enabled, form.btnNap.Enabled})
         CloseMain(form)
     End Sub
+
+    <Fact>
+    Public Sub AttendanceFileIsReleasedAfterBadDate()
+        Dim file = IO.Path.Combine(Application.StartupPath, "Attlog.dat")
+        IO.File.WriteAllText(file, "1" & vbTab & "2024.03.05" & vbTab & "08:15:30" & vbTab & "'00123" & vbCrLf)
+        Assert.Throws(Of FormatException)(Function() XuLy.CreateTableFromFile(file))
+        IO.File.Open(file, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Close()
+        IO.File.Delete(file)
+    End Sub
 End Class
