@@ -156,7 +156,6 @@ Module XuLy
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function ExcuteNonQuery(ByVal sqlQuery As String, ByVal commandtype As CommandType, ByVal ParamArray pars() As Object) As Boolean
-        Dim result As Boolean = False
         Dim connect As New SqlConnection(GetConnetionString)
         Try
             If connect.State = ConnectionState.Closed Then connect.Open()
@@ -191,7 +190,6 @@ Module XuLy
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function ExcuteQuery(ByVal sqlQuery As String, ByVal commandtype As CommandType, ByVal ParamArray pars() As Object) As DataSet
-        Dim result As Boolean = False
         Dim connect As New SqlConnection(GetConnetionString)
         Dim dssource As New DataSet
         Try
