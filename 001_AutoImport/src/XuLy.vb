@@ -139,8 +139,6 @@ Module XuLy
             ' A failure raises to the caller, so it is not taken for a query with no rows.
             adapter.Fill(ds, "table")
             Result = ds.Tables("table")
-        Catch ex As Exception
-            Throw
         Finally
             If ketnoi.State = ConnectionState.Open Then ketnoi.Close()
         End Try
@@ -205,8 +203,6 @@ Module XuLy
             data.SelectCommand = cmd
             ' A failure raises to the caller, so it is not taken for an empty DataSet.
             data.Fill(dssource)
-        Catch ex As Exception
-            Throw
         Finally
             If connect.State = ConnectionState.Open Then connect.Close()
         End Try
@@ -237,8 +233,6 @@ Module XuLy
             Next
             ' Returns Nothing when the query yields no rows; a failure raises to the caller.
             obj = cmd.ExecuteScalar
-        Catch ex As Exception
-            Throw
         Finally
             If connect.State = ConnectionState.Open Then connect.Close()
         End Try
